@@ -7,6 +7,7 @@ Partial Class APT
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
+            NotifyIcon1.Dispose()
         End If
         MyBase.Dispose(disposing)
     End Sub
