@@ -41,6 +41,7 @@ Public Class APT
             ' Stopped first so the program starts once per cycle; Step3 turns it back on for a
             ' repeat.
             Timer1.Enabled = False
+            If Prs IsNot Nothing Then Prs.Dispose() : Prs = Nothing
             Prs = System.Diagnostics.Process.Start(Status(0))
             With NotifyIcon1
                 Select Case Status(2)
@@ -95,8 +96,9 @@ Public Class APT
     Private Sub Step3()
         Try
             With NotifyIcon1
-                ' If Kill throws, the empty Catch ends Step3 and no next step runs.
-                If Status(6) = "1" Then Prs.Kill()
+                ' Skips Kill when no program was started or it has already exited, so the next step
+                ' runs.
+                If Status(6) = "1" AndAlso Prs IsNot Nothing AndAlso Not Prs.HasExited Then Prs.Kill()
                 Select Case Status(4)
                     Case "1"
                         .BalloonTipText = "リピートします。"

@@ -60,7 +60,7 @@ Public Class TimerJobTests
     <Fact>
     Public Sub WaitForExitHoldsTheNextStepUntilTheProgramEnds()
         Dim Program As String = Script(Dir, "wait", "echo start >> " & Output & vbLf & "sleep 1" & vbLf & "echo end >> " & Output)
-        Run(Apt("wait.apt", Program, "0.2", "1", "0", "2", Echo("next"), "0", ""))
+        Run(Apt("wait.apt", Program, "0.2", "1", "0", "2", Echo("next"), "1", ""))
         Threading.Thread.Sleep(1000)
         Assert.Equal({"start", "end", "next"}, File.ReadAllLines(Output))
     End Sub
