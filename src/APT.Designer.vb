@@ -23,7 +23,7 @@ Partial Class APT
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(APT))
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.終了終了ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.終了ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.NotifyIcon1 = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
@@ -32,15 +32,15 @@ Partial Class APT
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.終了終了ToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.終了ToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         Me.ContextMenuStrip1.Size = New System.Drawing.Size(95, 26)
         '
-        '終了終了ToolStripMenuItem
+        '終了ToolStripMenuItem
         '
-        Me.終了終了ToolStripMenuItem.Name = "終了終了ToolStripMenuItem"
-        Me.終了終了ToolStripMenuItem.Size = New System.Drawing.Size(94, 22)
-        Me.終了終了ToolStripMenuItem.Text = "終了"
+        Me.終了ToolStripMenuItem.Name = "終了ToolStripMenuItem"
+        Me.終了ToolStripMenuItem.Size = New System.Drawing.Size(94, 22)
+        Me.終了ToolStripMenuItem.Text = "終了"
         '
         'NotifyIcon1
         '
@@ -70,6 +70,6 @@ Partial Class APT
     Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents Timer2 As System.Windows.Forms.Timer
-    Friend WithEvents 終了終了ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 終了ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class

@@ -3,12 +3,12 @@ Public Class APT
     Private Prs As Process
 #Region "イベントハンドラー"
     ''' <summary>
-    ''' 終了終了ToolStripMenuItem_Click()
+    ''' 終了ToolStripMenuItem_Click()
     ''' </summary>
     ''' <param name="sender">イベントの発生したオブジェクト</param>
     ''' <param name="e">イベントオブジェクト</param>
     ''' <remarks>終了処理</remarks>
-    Private Sub 終了終了ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終了終了ToolStripMenuItem.Click
+    Private Sub 終了ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終了ToolStripMenuItem.Click
         Me.Dispose()
     End Sub
     ''' <summary>

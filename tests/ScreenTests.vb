@@ -51,7 +51,7 @@ Public Class ScreenTests
         Dim Output As String = Path.Combine(Dir, "out.txt")
         Status = {TimerJobTests.Script(Dir, "run", "echo run >> " & Output), "30", "0", "0", "0", "", "0", ""}
         Dim Ind As New APT
-        AddHandler Ind.Shown, Sub() Ind.BeginInvoke(New MethodInvoker(AddressOf Ind.終了終了ToolStripMenuItem.PerformClick))
+        AddHandler Ind.Shown, Sub() Ind.BeginInvoke(New MethodInvoker(AddressOf Ind.終了ToolStripMenuItem.PerformClick))
         Ind.ShowDialog()
         Assert.True(Ind.IsDisposed)
         Assert.False(File.Exists(Output))
