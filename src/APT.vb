@@ -12,12 +12,12 @@ Public Class APT
         Me.Dispose()
     End Sub
     ''' <summary>
-    ''' Form1_Load()
+    ''' APT_Load()
     ''' </summary>
     ''' <param name="sender">イベントの発生したオブジェクト</param>
     ''' <param name="e">イベントオブジェクト</param>
     ''' <remarks>起動時にタイマーセット</remarks>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub APT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             With Timer1
                 ' Status(1) is in seconds; Val gives 0 for non-numeric text, and a zero interval
