@@ -29,9 +29,9 @@ Module MainRu
     End Sub
     Public Sub SaveFile(ByVal FileName As String)
         Try
-            Dim UTF8 As Encoding = Encoding.GetEncoding(50220)
+            Dim Jis As Encoding = Encoding.GetEncoding(50220)
             Dim Data As String = Join(Status, vbTab)
-            Dim b() As Byte = UTF8.GetBytes(Data)
+            Dim b() As Byte = Jis.GetBytes(Data)
             File.WriteAllBytes(FileName, b)
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -40,9 +40,9 @@ Module MainRu
     Public Sub LoadFile(ByVal FileName As String)
         Try
             ' Must use the same code page as SaveFile, or saved text will not read back.
-            Dim UTF8 As Encoding = Encoding.GetEncoding(50220)
+            Dim Jis As Encoding = Encoding.GetEncoding(50220)
             Dim b() As Byte = File.ReadAllBytes(FileName)
-            Dim Data As String = New String(UTF8.GetChars(b))
+            Dim Data As String = New String(Jis.GetChars(b))
             ' Tab is the separator SaveFile writes, so a tab inside a value adds a field.
             Status = Data.Split(CChar(vbTab))
             ' Fixes Status at eight fields. Extra fields are dropped and missing ones stay
