@@ -42,7 +42,7 @@ Module MainRu
             ' Must use the same code page as SaveFile, or saved text will not read back.
             Dim Jis As Encoding = Encoding.GetEncoding(50220)
             Dim b() As Byte = File.ReadAllBytes(FileName)
-            Dim Data As String = New String(Jis.GetChars(b))
+            Dim Data As String = Jis.GetString(b)
             ' Tab is the separator SaveFile writes, so a tab inside a value adds a field.
             Status = Data.Split(CChar(vbTab))
             ' Fixes Status at eight fields. Extra fields are dropped and missing ones stay
